@@ -71,8 +71,8 @@ Public NotInheritable Class Site
         Dim passwordID As Object = Nothing
         If userName IsNot Nothing Then
             Execute("INSERT INTO PasswordLists (TreePath, ImageFileName) VALUES (@p0, @p1)", "\Servers\" & userName, userName & ".png")
-            Execute("INSERT INTO Passwords (PasswordListID, Title, UserName) VALUES (last_insert_rowid(), @p0, @p1)", "Title of " & userName, userName)
-            passwordID = Scalar("SELECT last_insert_rowid()")
+            Execute("INSERT INTO Passwords (PasswordListID, Title, UserName) VALUES ((SELECT MAX(PasswordListID) FROM PasswordLists), @p0, @p1)", "Title of " & userName, userName)
+            passwordID = Scalar("SELECT MAX(PasswordID) FROM Passwords")
         End If
         Execute("INSERT INTO RemoteSessionCredentials (Description, HostName, SiteLocation, RemoteConnectionType, PasswordID) VALUES (@p0, @p1, @p2, 'RDP', @p3)",
                 description, hostName, siteLocation, passwordID)
@@ -89,7 +89,7 @@ Public NotInheritable Class Site
         For Each input As Match In Regex.Matches(page.Html, "<input type=""(?:hidden|text)""[^>]*?name=""([^""]*)""[^>]*?value=""([^""]*)""|<input type=""(?:hidden|text)""[^>]*?value=""([^""]*)""[^>]*?name=""([^""]*)""")
             If input.Groups(1).Success Then form(input.Groups(1).Value) = WebUtility.HtmlDecode(input.Groups(2).Value) Else form(input.Groups(4).Value) = WebUtility.HtmlDecode(input.Groups(3).Value)
         Next
-        If page.Html.Contains(String.Format("name=""{0}"" value=", target)) AndAlso page.Html.Contains("type=""submit"" name=""" & target) Then
+        If page.Html.Contains(String.Format("type=""submit"" name=""{0}""", target)) Then
             form(target) = "x"
         Else
             form("__EVENTTARGET") = target
