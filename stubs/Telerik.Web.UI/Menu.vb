@@ -45,8 +45,9 @@ Namespace Telerik.Web.UI
             "  var item = { get_text: function () { return link.getAttribute('data-text'); }, get_value: function () { return link.getAttribute('data-value'); } };" & vbLf &
             "  var cancel = false, args = { get_item: function () { return item; }, set_cancel: function (value) { cancel = value; } };" & vbLf &
             "  if (handler) window[handler](link.closest('.RadMenu'), args);" & vbLf &
+            "  var group = link.parentNode.querySelector('ul'), parent = link.closest('.rmGroup');" & vbLf &
+            "  if (!group && parent) { parent.style.display = 'none'; RadMenu_Image(parent.parentNode.querySelector('img'), false); }" & vbLf &
             "  if (cancel) return false;" & vbLf &
-            "  var group = link.parentNode.querySelector('ul');" & vbLf &
             "  if (group) { group.style.display = group.style.display == 'none' ? '' : 'none'; RadMenu_Image(link.querySelector('img'), false); }" & vbLf &
             "  return true;" & vbLf &
             "}" & vbLf &
