@@ -21,9 +21,7 @@ Public Class GridTests
     <Fact>
     Public Sub PagingAndSortingChangeTheRowsShown()
         Using site As New Site()
-            For index = 1 To 25
-                site.AddCredential(String.Format("Server {0:00}", index), "host*")
-            Next
+            site.AddServers(25)
             Dim page = site.Get()
             Assert.Equal(10, page.Rows().Count)
             Assert.Contains("25 items in 3 pages", page.Html)
@@ -34,8 +32,8 @@ Public Class GridTests
             Assert.Equal({"Server 05", "Server 04", "Server 03", "Server 02", "Server 01"}, page.Rows())
             page = site.PostBack(page, "RadGrid1$SortDescription")
             Assert.Equal("Server 21", page.Rows()(0))
-            page = site.PostBack(page, "RadGrid1$PageSizeButton", fields:=New Dictionary(Of String, String) From {{"RadGrid1$PageSizeBox", "4"}})
-            page = site.PostBack(page, "RadGrid1$GoToPageButton", fields:=New Dictionary(Of String, String) From {{"RadGrid1$GoToPageBox", "7"}})
+            page = site.PostBack(page, "RadGrid1$PageSizeButton", "RadGrid1$PageSizeBox", "4")
+            page = site.PostBack(page, "RadGrid1$GoToPageButton", "RadGrid1$GoToPageBox", "7")
             Assert.Equal({"Server 25"}, page.Rows())
         End Using
     End Sub
@@ -46,11 +44,11 @@ Public Class GridTests
             site.AddCredential("Web one", "web1", "alice")
             site.AddCredential("Web two", "web2", "bob")
             site.AddCredential("Database", "db", "Alice.Admin")
-            Dim page = site.PostBack(site.Get(), "RadGrid1$FilterButtonDescription", fields:=New Dictionary(Of String, String) From {{"RadGrid1$FilterDescription", "WEB"}})
+            Dim page = site.PostBack(site.Get(), "RadGrid1$FilterButtonDescription", "RadGrid1$FilterDescription", "WEB")
             Assert.Equal({"Web one", "Web two"}, page.Rows())
-            page = site.PostBack(page, "RadGrid1$FilterButtonUserName", fields:=New Dictionary(Of String, String) From {{"RadGrid1$FilterDescription", ""}, {"RadGrid1$FilterUserName", "ALICE"}})
+            page = site.PostBack(page, "RadGrid1$FilterButtonUserName", "RadGrid1$FilterDescription", "", "RadGrid1$FilterUserName", "ALICE")
             Assert.Equal({"Web one", "Database"}, page.Rows())
-            page = site.PostBack(page, "RadGrid1$FilterButtonUserName", fields:=New Dictionary(Of String, String) From {{"RadGrid1$FilterUserName", "Title of"}})
+            page = site.PostBack(page, "RadGrid1$FilterButtonUserName", "RadGrid1$FilterUserName", "Title of")
             Assert.Empty(page.Rows())
         End Using
     End Sub
@@ -61,7 +59,7 @@ Public Class GridTests
             Dim page = site.Get()
             Assert.Contains("No records to display.", page.Html)
             site.AddCredential("Web one", "web1")
-            page = site.PostBack(page, "RadGrid1$FilterButtonHostName", fields:=New Dictionary(Of String, String) From {{"RadGrid1$FilterHostName", "100% ['x'] *"}})
+            page = site.PostBack(page, "RadGrid1$FilterButtonHostName", "RadGrid1$FilterHostName", "100% ['x'] *")
             Assert.Equal(Net.HttpStatusCode.OK, page.Status)
             Assert.Contains("No records to display.", page.Html)
         End Using

@@ -1,25 +1,15 @@
 Imports Xunit
 
 Public Class LayoutTests
-    Private Shared Function Fields(ParamArray pairs As String()) As Dictionary(Of String, String)
-        Dim result As New Dictionary(Of String, String)()
-        For index = 0 To pairs.Length - 1 Step 2
-            result(pairs(index)) = pairs(index + 1)
-        Next
-        Return result
-    End Function
-
     <Fact>
     Public Sub ASavedLayoutComesBackOnAFreshRequest()
         Using site As New Site()
-            For index = 1 To 12
-                site.AddCredential(String.Format("Server {0:00}", index), "host*")
-            Next
-            Dim page = site.PostBack(site.Get(), "RadGrid1$FilterButtonDescription", fields:=Fields("RadGrid1$FilterDescription", "SERVER 1"))
+            site.AddServers(12)
+            Dim page = site.PostBack(site.Get(), "RadGrid1$FilterButtonDescription", "RadGrid1$FilterDescription", "SERVER 1")
             page = site.PostBack(page, "RadGrid1$SortDescription")
             page = site.PostBack(page, "RadGrid1$SortDescription")
-            page = site.PostBack(page, "RadGrid1$PageSizeButton", fields:=Fields("RadGrid1$PageSizeBox", "2"))
-            page = site.PostBack(page, "GridActionsComboBox", fields:=Fields("GridActionsComboBox", "Save"))
+            page = site.PostBack(page, "RadGrid1$PageSizeButton", "RadGrid1$PageSizeBox", "2")
+            page = site.PostBack(page, "GridActionsComboBox", "GridActionsComboBox", "Save")
             Assert.Contains("name=""GridActionsComboBox"" value=""""", page.Html)
             page = site.Get()
             Assert.Equal({"Server 12", "Server 11"}, page.Rows())
@@ -31,17 +21,15 @@ Public Class LayoutTests
     <Fact>
     Public Sub ResetsSetThePageSizeClearSortAndFiltersAndLast()
         Using site As New Site()
-            For index = 1 To 25
-                site.AddCredential(String.Format("Server {0:00}", index), "host*")
-            Next
-            Dim page = site.PostBack(site.Get(), "RadGrid1$FilterButtonDescription", fields:=Fields("RadGrid1$FilterDescription", "Server 2"))
+            site.AddServers(25)
+            Dim page = site.PostBack(site.Get(), "RadGrid1$FilterButtonDescription", "RadGrid1$FilterDescription", "Server 2")
             page = site.PostBack(page, "RadGrid1$SortDescription")
             page = site.PostBack(page, "RadGrid1$SortDescription")
-            page = site.PostBack(page, "GridActionsComboBox", fields:=Fields("GridActionsComboBox", "20"))
+            page = site.PostBack(page, "GridActionsComboBox", "GridActionsComboBox", "20")
             Assert.Equal(20, page.Rows().Count)
             Assert.Equal("Server 01", page.Rows()(0))
             Assert.Equal(20, site.Get().Rows().Count)
-            page = site.PostBack(page, "GridActionsComboBox", fields:=Fields("GridActionsComboBox", "0"))
+            page = site.PostBack(page, "GridActionsComboBox", "GridActionsComboBox", "0")
             Assert.Equal(25, page.Rows().Count)
             Assert.DoesNotContain("class=""rgPager""", page.Html)
             Assert.Equal(25, site.Get().Rows().Count)
@@ -51,10 +39,8 @@ Public Class LayoutTests
     <Fact>
     Public Sub TheHeadingChangesNothing()
         Using site As New Site()
-            For index = 1 To 12
-                site.AddCredential(String.Format("Server {0:00}", index), "host*")
-            Next
-            Dim page = site.PostBack(site.Get(), "GridActionsComboBox", fields:=Fields("GridActionsComboBox", ""))
+            site.AddServers(12)
+            Dim page = site.PostBack(site.Get(), "GridActionsComboBox", "GridActionsComboBox", "")
             Assert.Equal(10, page.Rows().Count)
             Assert.Equal(0, site.Scalar("SELECT COUNT(*) FROM GridLayouts"))
         End Using

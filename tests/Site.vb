@@ -78,13 +78,20 @@ Public NotInheritable Class Site
                 description, hostName, siteLocation, passwordID)
     End Sub
 
+    Public Sub AddServers(count As Integer)
+        For index = 1 To count
+            AddCredential(String.Format("Server {0:00}", index), "host*")
+        Next
+    End Sub
+
     Public Function [Get]() As Page
         Return New Page(_client.GetAsync(_url).Result)
     End Function
 
     ''' <summary>Posts the page's form back as a browser does when a control calls __doPostBack,
-    ''' or when the button named by target is clicked.</summary>
-    Public Function PostBack(page As Page, target As String, Optional argument As String = "", Optional fields As Dictionary(Of String, String) = Nothing) As Page
+    ''' or when the button named by target is clicked, with the fields given as name and value
+    ''' pairs (__EVENTARGUMENT among them) changed.</summary>
+    Public Function PostBack(page As Page, target As String, ParamArray fields As String()) As Page
         Dim form As New Dictionary(Of String, String)()
         For Each input As Match In Regex.Matches(page.Html, "<input type=""(?:hidden|text)""[^>]*?name=""([^""]*)""[^>]*?value=""([^""]*)""|<input type=""(?:hidden|text)""[^>]*?value=""([^""]*)""[^>]*?name=""([^""]*)""")
             If input.Groups(1).Success Then form(input.Groups(1).Value) = WebUtility.HtmlDecode(input.Groups(2).Value) Else form(input.Groups(4).Value) = WebUtility.HtmlDecode(input.Groups(3).Value)
@@ -93,13 +100,10 @@ Public NotInheritable Class Site
             form(target) = "x"
         Else
             form("__EVENTTARGET") = target
-            form("__EVENTARGUMENT") = argument
         End If
-        If fields IsNot Nothing Then
-            For Each field In fields
-                form(field.Key) = field.Value
-            Next
-        End If
+        For index = 0 To fields.Length - 1 Step 2
+            form(fields(index)) = fields(index + 1)
+        Next
         Return New Page(_client.PostAsync(_url, New FormUrlEncodedContent(form)).Result)
     End Function
 
