@@ -45,7 +45,7 @@ Public NotInheritable Class Site
         Throw New InvalidOperationException("The site did not start: " & File.ReadAllText(Path.Combine(_folder, "start.log")))
     End Sub
 
-    Public Sub Execute(sql As String, ParamArray values As Object())
+    Public Function Execute(sql As String, ParamArray values As Object()) As Object
         Using connection As New SqliteConnection("Data Source=" & Path.Combine(_folder, "App_Data/hosts.db") & ";Pooling=False")
             connection.Open()
             Dim command = connection.CreateCommand()
@@ -53,17 +53,12 @@ Public NotInheritable Class Site
             For index = 0 To values.Length - 1
                 command.Parameters.AddWithValue("@p" & index, If(values(index), DBNull.Value))
             Next
-            command.ExecuteNonQuery()
+            Return command.ExecuteScalar()
         End Using
-    End Sub
+    End Function
 
     Public Function Scalar(sql As String) As Long
-        Using connection As New SqliteConnection("Data Source=" & Path.Combine(_folder, "App_Data/hosts.db") & ";Pooling=False")
-            connection.Open()
-            Dim command = connection.CreateCommand()
-            command.CommandText = sql
-            Return CLng(command.ExecuteScalar())
-        End Using
+        Return CLng(Execute(sql))
     End Function
 
     ''' <summary>Adds a credential, with a password in a list when a user name is given.</summary>

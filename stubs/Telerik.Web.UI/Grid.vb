@@ -166,10 +166,10 @@ Namespace Telerik.Web.UI
             Return _keyValues(Array.IndexOf(_keyNames, keyName))
         End Function
 
-        ' A command from a control in the row reaches the grid with the row attached.
+        ' A command from a control in the row reaches the grid as a row command.
         Protected Overrides Function OnBubbleEvent(ByVal source As Object, ByVal args As EventArgs) As Boolean
             If TypeOf args IsNot CommandEventArgs Then Return False
-            RaiseBubbleEvent(Me, New GridCommandEventArgs(Me, args))
+            RaiseBubbleEvent(Me, New GridCommandEventArgs(args))
             Return True
         End Function
     End Class
@@ -187,13 +187,12 @@ Namespace Telerik.Web.UI
         End Sub
     End Class
 
+    ''' <summary>A command from a control in one of the grid's rows.</summary>
     Public Class GridCommandEventArgs
         Inherits CommandEventArgs
-        Public ReadOnly Property Item As GridItem
 
-        Friend Sub New(ByVal item As GridItem, ByVal e As CommandEventArgs)
+        Friend Sub New(ByVal e As CommandEventArgs)
             MyBase.New(e)
-            Me.Item = item
         End Sub
     End Class
 
