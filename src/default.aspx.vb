@@ -1045,8 +1045,8 @@ Namespace ASP
         Public Sub __DataBinding__control46(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As WebControls.Image = CType(sender, WebControls.Image)
             Dim Container As GridItem = CType(target.BindingContainer, GridItem)
-            ' The tooltip carries the item's TreePath, encoded before it is set.
-            target.ToolTip = Convert.ToString(System.Web.HttpUtility.HtmlEncode(Me.Eval("TreePath")), Globalization.CultureInfo.CurrentCulture)
+            ' The tooltip carries the item's TreePath. The image encodes it when it renders it.
+            target.ToolTip = Convert.ToString(Me.Eval("TreePath"), Globalization.CultureInfo.CurrentCulture)
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()> _

@@ -6,6 +6,7 @@ Public Class GridTests
         Using site As New Site()
             site.AddCredential("Web <servers>", "web*", "alice", "Paris")
             site.AddCredential("No password", "db*")
+            site.Execute("UPDATE PasswordLists SET TreePath = @p0", "\Servers & Routers\alice")
             Dim page = site.Get()
             Assert.Equal({"Web <servers>", "No password"}, page.Rows())
             Assert.Matches("<td style=""display:none;"">\s*1\s*</td>", page.Html)
@@ -13,7 +14,7 @@ Public Class GridTests
             Assert.Contains("Linked To Password", page.Html)
             Assert.Contains("Paris", page.Html)
             Assert.Contains("Title of alice", page.Html)
-            Assert.Matches("id=""RadGrid1_Item0_PasswordListImage[^""]*"" title=""\\Servers\\alice"" src=""../images/alice.png""", page.Html)
+            Assert.Matches("id=""RadGrid1_Item0_PasswordListImage[^""]*"" title=""\\Servers &amp; Routers\\alice"" src=""../images/alice.png""", page.Html)
             Assert.DoesNotContain("RadGrid1_Item1_PasswordListImage", page.Html)
         End Using
     End Sub
